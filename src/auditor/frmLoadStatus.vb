@@ -1,0 +1,13 @@
+Namespace auditor
+Public Class frmLoadStatus
+
+    ''' <summary>
+    ''' Only raised here, never reset; loading stops only where this flag is read.
+    ''' </summary>
+    Public cancelLoad As Boolean = False
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        cancelLoad = True
+    End Sub
+End Class
+End Namespace
