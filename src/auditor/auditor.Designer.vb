@@ -152,7 +152,6 @@ Partial Class auditor
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Info
         Me.dgvQueryResults.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.dgvQueryResults.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvQueryResults.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvQueryResults.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvQueryResults.Location = New System.Drawing.Point(0, 375)

@@ -14,6 +14,7 @@ Public Class auditor
     Public Sub init()
         loadSchemas()
 
+        cmbSchema.Items.Clear()
         For Each s As clsSchema In schemas
             cmbSchema.Items.Add(s.name)
         Next
@@ -73,9 +74,10 @@ Public Class auditor
             ' returns "" when no files remain.
             strFile = Dir(strPath & "\*.xml", FileAttribute.Normal)
 
-            Do Until strFile = ""
+            Do Until strFile = "" Or frmLoadStatus.cancelLoad
                 Try
                     frmLoadStatus.lblStatus.Text = strPath & "\" & strFile
+                    Application.DoEvents()
                     Dim xdoc As New XPathDocument(strPath & "\" & strFile)
                     nav = xdoc.CreateNavigator
                     s = New clsSchema
@@ -270,6 +272,10 @@ Public Class auditor
                 strQuery += " and @serialDate<='" & Int(dtpEnd.Value.ToOADate) & "'"
             End If
 
+            If txtDocument.Text <> "" Then
+                strQuery += " and @document='" & txtDocument.Text & "'"
+            End If
+
             If txtWildCard.Text <> "" Then
                 ' @* matches when any attribute of the audit equals the text, including name, type
                 ' or a key field.
@@ -318,6 +324,7 @@ Public Class auditor
                 If ds.Tables(0).Rows.Count > 0 Then
                     Me.dgvQueryResults.DataSource = ds
                     Me.dgvQueryResults.DataMember = "audit"
+                    Me.dgvQueryResults.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
                 Else
                     Me.dgvQueryResults.DataSource = Nothing
                     Me.dgvQueryResults.Refresh()

@@ -13,13 +13,13 @@ Public Class frmSettings
     Private Sub frmSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' GetSetting gives an empty string when nothing has been saved yet.
-        txtAuditFolderPath.Text = GetSetting("EVRATOAuditor", "Settings", "auditPath")
+        txtAuditFolderPath.Text = GetSetting("DACSIAuditor", "Settings", "auditPath")
 
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The path is stored as typed, so an empty box saves an empty path.
-        SaveSetting("EVRATOAuditor", "Settings", "auditPath", txtAuditFolderPath.Text)
+        SaveSetting("DACSIAuditor", "Settings", "auditPath", txtAuditFolderPath.Text)
         Me.Close()
     End Sub
 
