@@ -173,9 +173,13 @@ namespace Auditor
 			if (openFileDialog1.ShowDialog() == DialogResult.OK)
 			{
 				// The rich text box embeds pictures only through a paste, so the image goes onto
-				// the clipboard first; this replaces whatever the user had copied.
-				Clipboard.SetImage(Image.FromFile(openFileDialog1.FileName));
-				this.txtEvidencias.Paste();
+				// the clipboard first; this replaces whatever the user had copied. The image is
+				// disposed after the paste, so the file is not kept locked.
+				using (Image image = Image.FromFile(openFileDialog1.FileName))
+				{
+					Clipboard.SetImage(image);
+					this.txtEvidencias.Paste();
+				}
 				this.txtEvidencias.Focus();
 				return;
 			}

@@ -67,6 +67,7 @@ Public Class auditor
 
         schemas.Clear()
 
+        frmLoadStatus.cancelLoad = False
         frmLoadStatus.Show()
 
         Try
@@ -197,7 +198,9 @@ Public Class auditor
                 For Each a As clsAudit In s.audits
                     cmbAudit.Items.Add(a.name)
                 Next
-                cmbAudit.SelectedIndex = 0
+                If cmbAudit.Items.Count > 0 Then
+                    cmbAudit.SelectedIndex = 0
+                End If
             End If
         Next
     End Sub
@@ -231,7 +234,7 @@ Public Class auditor
             nav = xdoc.CreateNavigator
             strQuery = "/audits/audit["
 
-            strQuery = strQuery & "@name='" & objCurrentAudit.name & "'"
+            strQuery = strQuery & "@name=" & xpathLiteral(objCurrentAudit.name)
             ' Index 0 ("Inbound/Outbound") adds no condition. The cases follow the item order set
             ' in the designer.
             Select Case cmbDisposition.SelectedIndex
@@ -254,11 +257,11 @@ Public Class auditor
 
             ' Index 0 is the "Any" entry inserted by setControls.
             If cmbSetName.SelectedIndex > 0 Then
-                strQuery += " and @setName='" & cmbSetName.SelectedItem & "'"
+                strQuery += " and @setName=" & xpathLiteral(cmbSetName.SelectedItem)
             End If
 
             If cmbTrxName.SelectedIndex > 0 Then
-                strQuery += " and @trxName='" & cmbTrxName.SelectedItem & "'"
+                strQuery += " and @trxName=" & xpathLiteral(cmbTrxName.SelectedItem)
             End If
 
             If dtpStart.Value <> dtpStart.MinDate Then
@@ -273,13 +276,13 @@ Public Class auditor
             End If
 
             If txtDocument.Text <> "" Then
-                strQuery += " and @document='" & txtDocument.Text & "'"
+                strQuery += " and @document=" & xpathLiteral(txtDocument.Text)
             End If
 
             If txtWildCard.Text <> "" Then
                 ' @* matches when any attribute of the audit equals the text, including name, type
                 ' or a key field.
-                strQuery += " and @*='" & txtWildCard.Text & "'"
+                strQuery += " and @*=" & xpathLiteral(txtWildCard.Text)
             End If
 
             ' Only text boxes advance i, so the i-th box maps to auditKeys(i). This holds because
@@ -287,7 +290,7 @@ Public Class auditor
             For Each c In Me.tlpAuditKeys.Controls
                 If TypeOf c Is TextBox Then
                     If c.text <> "" Then
-                        strQuery += " and @" & objCurrentAudit.auditKeys(i) & "='" & c.Text & "'"
+                        strQuery += " and @" & objCurrentAudit.auditKeys(i) & "=" & xpathLiteral(c.Text)
                     End If
                     i += 1
                 End If
@@ -334,8 +337,17 @@ Public Class auditor
                 Me.dgvQueryResults.Refresh()
             End If
         Catch
+            MsgBox("An error occurred while running the query - Error is: " & Err.Description)
         End Try
     End Sub
+
+    ' Gives text as an XPath string literal. XPath has no escape character, so text that holds
+    ' both quote marks is split at each apostrophe and joined again with concat.
+    Private Function xpathLiteral(ByVal text As String) As String
+        If Not text.Contains("'") Then Return "'" & text & "'"
+        If Not text.Contains("""") Then Return """" & text & """"
+        Return "concat('" & text.Replace("'", "',""'"",'") & "')"
+    End Function
 
     Private Sub btnSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettings.Click
         Dim strTmp As String = GetSetting("DACSIAuditor", "Settings", "auditPath", "")

@@ -2,7 +2,7 @@ Namespace auditor
 Public Class frmLoadStatus
 
     ''' <summary>
-    ''' Only raised here, never reset; loading stops only where this flag is read.
+    ''' Raised here, and lowered by loadSchemas before each scan; loading stops only where this flag is read.
     ''' </summary>
     Public cancelLoad As Boolean = False
 

@@ -90,6 +90,10 @@ Public Class AuditorTests
             f.init()
             Assert.Equal({"shipping.xml"}, Items(f, "cmbSchema"))
             Assert.Equal({"Ship Notices"}, Items(f, "cmbAudit"))
+            ' A schema file with no audit lists none.
+            UseFolder("empty.xml", "<audits/>")
+            f.init()
+            Assert.Empty(Items(f, "cmbAudit"))
         End Using
     End Sub
 
@@ -112,19 +116,28 @@ Public Class AuditorTests
     <Fact>
     Public Sub CancelOnTheLoadingDialogStopsTheLoad()
         UseFolder(Enumerable.Range(0, 50).SelectMany(Function(i) {"s" & i & ".xml", Shipping}).ToArray())
-        Dim loadStatus As Form = Nothing
-        Dim cancel = Sub(frm As Form)
-                         loadStatus = frm
-                         Find(Of Button)(frm, "btnCancel").PerformClick()
-                     End Sub
+        Dim cancel = Sub(frm As Form) Find(Of Button)(frm, "btnCancel").PerformClick()
         Using t = WhenOpen(Function(frm) frm.Name = "frmLoadStatus" AndAlso frm.Visible, cancel), f As New auditor.auditor
-            Try
-                f.init()
-                Assert.InRange(Items(f, "cmbSchema").Length, 1, 49)
-            Finally
-                ' The flag is never reset, so later loads need a fresh dialog.
-                loadStatus?.Close()
-            End Try
+            f.init()
+            Assert.InRange(Items(f, "cmbSchema").Length, 1, 49)
+            ' The next load is not cancelled by the last one's Cancel.
+            f.init()
+            Assert.Equal(50, Items(f, "cmbSchema").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FailedQueryIsReported()
+        ' With no schema in the folder, there is nothing to query.
+        UseFolder()
+        Dim reported = False
+        Using t = WhenOpen(Function(frm) frm.Modal, Sub(box)
+                                                        reported = True
+                                                        box.Close()
+                                                    End Sub), f As New auditor.auditor
+            f.init()
+            f.runQuery()
+            Assert.True(reported)
         End Using
     End Sub
 
